@@ -6,12 +6,6 @@ Partial Public Class GARVEVEL_APP
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Every hidWriteEx call addresses the device by this vendor and product ID pair.
-    ''' </summary>
-    Const VendorID1 As Integer = &H1781
-    Const ProductID1 As Integer = &H7EE
-
-    ''' <summary>
     ''' Shows a reply in TextBox_INPUT with the "'R: " prefix, and TextChanged then copies it to
     ''' temp.log.
     ''' </summary>
@@ -21,7 +15,7 @@ Partial Public Class GARVEVEL_APP
         If (read_bt = True) Then
             ' The whole TempBuffer is decoded as ASCII, so every byte in it becomes part of line
             ' and of the logged reply.
-            line = Text.Encoding.ASCII.GetString(TempBuffer)
+            line = System.Text.Encoding.ASCII.GetString(TempBuffer)
             TextBox_INPUT.AppendText("'R: " & line)
             TextBox_INPUT.AppendText(vbNewLine)
             ' The wait loops spin until this turns True, then take line as the reply to the

@@ -1,9 +1,6 @@
 Partial Public Class GARVEVEL_APP
     Inherits System.Windows.Forms.Form
 
-    Private Const VendorID1 As Integer = 6017
-    Private Const ProductID1 As Integer = 2030
-
     ''' <summary>
     ''' Reads ten configuration bytes one request at a time, requests 30 to 39. Each reply is
     ''' awaited before the next request is sent, and only then are the bytes mapped onto the fields.
