@@ -1,32 +1,5 @@
-Imports FENVOBEX
-Namespace Global.GARVEVEL_EVVEFEN
 Partial Public Class GARVEVEL_APP
     Inherits System.Windows.Forms.Form
-
-    Dim d As Double
-    Dim line As String
-    Dim OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
-    Dim StringSeparators() As String
-    Dim CH() As String
-
-    Dim lineCount As Integer
-    Dim lineCounter As Integer
-    Dim OpenString As String
-
-    Dim dt_alt As System.Data.DataTable
-    Dim dt_pre As System.Data.DataTable
-    Dim dt_acc As System.Data.DataTable
-    Dim dt_vel As System.Data.DataTable
-    Dim dt_vel_acc As System.Data.DataTable
-
-    Friend WithEvents RadioButton_OPEN As System.Windows.Forms.RadioButton
-    Friend WithEvents TextBox_INPUT As System.Windows.Forms.TextBox
-    Friend WithEvents Chart_ACC As System.Windows.Forms.DataVisualization.Charting.Chart
-    Friend WithEvents Chart_ALT As System.Windows.Forms.DataVisualization.Charting.Chart
-    Friend WithEvents Chart_PRE As System.Windows.Forms.DataVisualization.Charting.Chart
-    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
-    Friend WithEvents Chart_VEL As System.Windows.Forms.DataVisualization.Charting.Chart
-    Friend WithEvents TextBox_Progress As System.Windows.Forms.TextBox
 
     'FILE OPEN
     Private Sub RadioButton_OPEN_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_OPEN.CheckedChanged
@@ -123,4 +96,3 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
 End Class
-End Namespace
