@@ -446,7 +446,7 @@ Partial Public Class GARVEVEL_APP
 
             End If
 
-        Else
+        ElseIf RadioButton_FORMAT_MEMORY.Checked = True Then
 
             If MsgBox("USB NOT CONNECTED", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok Then
 
