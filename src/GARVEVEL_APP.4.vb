@@ -49,9 +49,9 @@ Partial Public Class GARVEVEL_APP
 
     Private Sub TextBox_INPUT_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_INPUT.TextChanged
         Try
-            ' Clearing TextBox_INPUT also raises this event. This check keeps that from touching
-            ' temp.log.
-            If TextBox_INPUT.Text <> "" Then
+            ' Only a change that ends the text with a new line completes a line. The first part of
+            ' a reply, and clearing TextBox_INPUT, leave temp.log alone.
+            If TextBox_INPUT.Text.EndsWith(vbLf) Then
                 temp_string_array = TextBox_INPUT.Lines
                 ' After an AppendText that ends in vbNewLine, Lines ends with an empty entry, so
                 ' the second-to-last entry is the line just completed. Example: "'S: 124" &
