@@ -38,6 +38,7 @@ Namespace Global
             If hidGetHandle(VendorID, ProductID) <> 0 Then
                 Memory = New List(Of String)(Array.FindAll(File.ReadAllLines(MemoryFile()), Function(l) l.Trim() <> "" AndAlso Not l.StartsWith("'")))
                 Sensors = New List(Of String)(Memory)
+                LiveRecord = 0
                 Notify(Sub(f) f.OnPlugged(DeviceHandle))
                 Notify(Sub(f) f.OnChanged())
             End If
