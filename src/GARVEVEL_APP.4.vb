@@ -528,10 +528,11 @@ Partial Public Class GARVEVEL_APP
             ' Clearing raises TextChanged with empty text, which leaves temp.log untouched.
             TextBox_INPUT.Clear()
 
-            ' These series names must match the names defined on the three charts.
+            ' These series names must match the names defined on the four charts.
             Chart_ACC.Series("ACC").Points.Clear()
             Chart_PRE.Series("PRE").Points.Clear()
             Chart_ALT.Series("ALT").Points.Clear()
+            Chart_VEL.Series("VEL").Points.Clear()
 
             Label_Xsp.Text = "Xsp="
             Label_Xep.Text = "Xep="
