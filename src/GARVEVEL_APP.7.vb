@@ -474,7 +474,7 @@ Partial Public Class GARVEVEL_APP
         Gr.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size, CopyPixelOperation.SourceCopy)
         ' Date parts are not zero-padded, so hour 9, minute 5 and second 2 end the name with
         ' _9_5_2. Two captures within the same second write to the same file.
-        FileImg.Save(System.IO.Directory.GetCurrentDirectory & "\BREO_M_" & System.DateTime.Now.Year & "_" & System.DateTime.Now.Month & "_" & System.DateTime.Now.Day & "_" & System.DateTime.Now.Hour & "_" & System.DateTime.Now.Minute & "_" & System.DateTime.Now.Second & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+        FileImg.Save(System.IO.Directory.GetCurrentDirectory & System.IO.Path.DirectorySeparatorChar & "BREO_M_" & System.DateTime.Now.Year & "_" & System.DateTime.Now.Month & "_" & System.DateTime.Now.Day & "_" & System.DateTime.Now.Hour & "_" & System.DateTime.Now.Minute & "_" & System.DateTime.Now.Second & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         Process.Start("explorer.exe", System.IO.Directory.GetCurrentDirectory)
 
     End Sub
