@@ -17,7 +17,6 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
     End Enum
 
     Public Enum IntervalAutoMode
-        FixedCount
         VariableCount
     End Enum
 
@@ -49,7 +48,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             e.Graphics.DrawRectangle(Pens.Gray, plot)
             For Each s As Series In Series
                 If s.Points.Count = 0 Then Continue For
-                Dim axis As Axis = If(ChartAreas(s.ChartArea), ChartAreas(0)).AxisY
+                Dim axis As Axis = ChartAreas(s.ChartArea).AxisY
                 Dim low As Double = If(Double.IsNaN(axis.Minimum), s.Points.Min(Function(p) p.YValue), axis.Minimum)
                 Dim high As Double = If(Double.IsNaN(axis.Maximum), s.Points.Max(Function(p) p.YValue), axis.Maximum)
                 If high <= low Then high = low + 1
