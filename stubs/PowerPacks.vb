@@ -4,7 +4,7 @@ Imports System.Collections.Generic
 Imports System.Drawing
 Imports System.Windows.Forms
 
-Namespace Microsoft.VisualBasic.PowerPacks
+Namespace Global.Microsoft.VisualBasic.PowerPacks
 
     Public MustInherit Class Shape
         Public Property BorderColor As Color = Color.Black
