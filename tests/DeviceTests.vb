@@ -115,6 +115,20 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub CancelledDownloadOrFormatSendsNothing()
+        Dim file As String = Memory(Flight)
+        Start(file)
+        Answer(DialogResult.Cancel, DialogResult.Cancel)
+        Click("RadioButton_DOWNLOAD_MEMORY")
+        Click("RadioButton_FORMAT_MEMORY")
+
+        Assert.Equal({"DOWNLOAD MEMORY", "FORMAT MEMORY - ARE YOU SURE"}, Shown)
+        Assert.Empty(LogLines())
+        Assert.True(Find(Of RadioButton)("RadioButton1").Checked)
+        Assert.Equal(Flight, IO.File.ReadAllLines(file))
+    End Sub
+
+    <Fact>
     Public Sub WithoutTheDeviceSendsNothing()
         Start()
         Assert.Equal("BREO M/N USB NOT CONNECTED", Find(Of Button)("Button_BREO_M").Text)

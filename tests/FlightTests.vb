@@ -14,11 +14,11 @@ Public Class FlightTests
     ''' 100 m at record 29, down 5 m a record to 0 m at record 49. The motor peaks at 12.5 g at record
     ''' 13 and burns out at record 17; fire1 is set at record 31 (90 m) and fire2 at 43 (30 m).
     ''' </summary>
-    Private Shared Function Flight() As String()
+    Private Shared Function Flight(Optional landing As Integer = 0) As String()
         Dim burn() As Double = {3, 6, 9, 12.5, 6, 3, 2.5, 0.5}
         Return Enumerable.Range(0, 60).Select(
             Function(n)
-                Dim altitude As Integer = If(n < 10 OrElse n >= 49, 0, If(n <= 29, 5 * (n - 9), 100 - 5 * (n - 29)))
+                Dim altitude As Integer = If(n < 10, 0, If(n >= 49, landing, If(n <= 29, 5 * (n - 9), 100 - 5 * (n - 29))))
                 Dim g As Double = If(n >= 10 AndAlso n <= 17, burn(n - 10), If(n >= 18 AndAlso n <= 28, -0.5, 1))
                 Return String.Format(CultureInfo.InvariantCulture, "{0};{1:0.000};{2:0.00};{3:0.000};{4:0.00};{5};{6}",
                                      n, n * 0.025, altitude, 101.325 - altitude * 0.012, g, If(n = 31, 1, 0), If(n = 43, 1, 0))
@@ -50,6 +50,12 @@ Public Class FlightTests
         Start()
         Open(FlightFile(Flight()))
         Assert.Equal(Flight().Select(Function(r) "'R: D;" & r), LogLines())
+
+        Answer(DialogResult.Cancel)
+        Click("RadioButton_OPEN")
+        Assert.Equal("DATA IN LOG BOX WILL BE LOST", Shown.Last())
+        Assert.Equal(Flight().Length, LogLines().Length)
+        Assert.True(Find(Of RadioButton)("RadioButton1").Checked)
 
         Open(FlightFile({"0;0.000;0.00", "1;0.025;0.00"}))
         Assert.StartsWith("CAN NOT OPEN THE FILE.", Shown.Last())
@@ -93,6 +99,16 @@ Public Class FlightTests
         Click("Button_PLOT")
         Assert.Equal({"Xsp=5", "Xep=55", "ALmax=100 m"}, {"Xsp", "Xep", "ALmax"}.Select(AddressOf Result))
         Assert.Equal(51, Points("ALT").Count)
+    End Sub
+
+    <Fact>
+    Public Sub FindsTheLandingWhereTheAltitudeStopsAboveZero()
+        Start()
+        Open(FlightFile(Flight(landing:=2)))
+        Click("Button_PLOT")
+
+        Assert.Equal({"Xsp=9", "Xep=49"}, {"Xsp", "Xep"}.Select(AddressOf Result))
+        Assert.Equal(41, Points("ALT").Count)
     End Sub
 
     <Fact>

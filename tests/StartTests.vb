@@ -12,6 +12,7 @@ Public Class StartTests
         Assert.Equal(Color.Green, status.BackColor)
         Dim started As String = File.ReadAllLines("temp.log").Single()
         Assert.StartsWith("'", started)
+        Assert.Empty(Shown)
         Assert.InRange(Date.Parse(started.Substring(1), Globalization.CultureInfo.GetCultureInfo("en-US")), Now.AddMinutes(-1), Now)
     End Sub
 
