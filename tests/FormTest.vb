@@ -112,6 +112,8 @@ Public MustInherit Class FormTest
             open.Close()
         Next
         Pump(50)
+        Directory.SetCurrentDirectory(Path.GetTempPath())
+        Directory.Delete(Folder, True)
     End Sub
 
 End Class
