@@ -17,6 +17,9 @@ Namespace Global
         Private Const ProductID As Integer = &H7EE
 
         Private Host As Control
+        ''' <summary>The memory file named at connection, and whether it existed then.</summary>
+        Private MemoryFile As String
+        Private Attached As Boolean
         Private ReadNotify As Boolean
         ''' <summary>The flight memory, and the flight that the sensors replay from the start.</summary>
         Private Memory As New List(Of String)
@@ -29,14 +32,12 @@ Namespace Global
         Private NextRecord As Integer
         Private LiveRecord As Integer
 
-        Private Function MemoryFile() As String
-            Return Environment.GetEnvironmentVariable("BREO_MN_MEMORY")
-        End Function
-
         Public Function ConnectToHID(ByVal pHostWin As Control) As Boolean
             Host = pHostWin
-            If hidGetHandle(VendorID, ProductID) <> 0 Then
-                Memory = New List(Of String)(Array.FindAll(File.ReadAllLines(MemoryFile()), Function(l) l.Trim() <> "" AndAlso Not l.StartsWith("'")))
+            MemoryFile = Environment.GetEnvironmentVariable("BREO_MN_MEMORY")
+            Attached = MemoryFile <> "" AndAlso File.Exists(MemoryFile)
+            If Attached Then
+                Memory = New List(Of String)(Array.FindAll(File.ReadAllLines(MemoryFile), Function(l) l.Trim() <> "" AndAlso Not l.StartsWith("'")))
                 Sensors = New List(Of String)(Memory)
                 LiveRecord = 0
                 Notify(Sub(f) f.OnPlugged(DeviceHandle))
@@ -57,9 +58,7 @@ Namespace Global
         End Sub
 
         Public Function hidGetHandle(ByVal pVendorID As Integer, ByVal pProductID As Integer) As Integer
-            Dim memoryName As String = MemoryFile()
-            If pVendorID = VendorID AndAlso pProductID = ProductID AndAlso memoryName <> "" AndAlso File.Exists(memoryName) Then Return DeviceHandle
-            Return 0
+            Return If(Attached AndAlso pVendorID = VendorID AndAlso pProductID = ProductID, DeviceHandle, 0)
         End Function
 
         Public Function hidGetVendorID(ByVal pHandle As Integer) As Integer
@@ -111,7 +110,7 @@ Namespace Global
                 LiveRecord = If(LiveRecord + 1 < Sensors.Count, LiveRecord + 1, 0)
             ElseIf value = 16 Then
                 Memory.Clear()
-                File.WriteAllText(MemoryFile(), "")
+                File.WriteAllText(MemoryFile, "")
                 Reply = "16"
             ElseIf value = 17 Then
                 NextRecord = 0
