@@ -57,7 +57,7 @@ Public MustInherit Class FormTest
     End Function
 
     Protected Sub Click(name As String)
-        CObj(Form.Controls.Find(name, True).Single()).PerformClick()
+        CObj(Find(Of Control)(name)).PerformClick()
         Pump(100)
     End Sub
 
