@@ -24,6 +24,27 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
+    ''' <summary>
+    ''' Waits for PortDataReceived to flag the reply to the request just sent, pumping messages with
+    ''' a 1 ms sleep a pass. With no reply within ReplyTimeout ms the exchange ends: read_bt is
+    ''' cleared, a live run stops as on an unplug, the user is warned, and False tells the caller to
+    ''' stop.
+    ''' </summary>
+    Private Function ReplyReceived() As Boolean
+        Dim sent As Date = Now
+        While DataReceived = False
+            If (Now - sent).TotalMilliseconds > ReplyTimeout Then
+                read_bt = False
+                Button_RUN.Text = "RUN"
+                MsgBox("USB NOT CONNECTED", MsgBoxStyle.Exclamation, "MESSAGE")
+                Return False
+            End If
+            Thread.Sleep(1)
+            Application.DoEvents()
+        End While
+        Return True
+    End Function
+
     Private Sub GARVEVEL_APP_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         infoReader = My.Computer.FileSystem.GetFileInfo(Directory.GetCurrentDirectory + "\temp.log")
         ' Example: 3,145,728 bytes / 1024 ^ 2 = 3.00 MB, which prompts. A size of exactly 2.00 MB
@@ -160,11 +181,9 @@ Partial Public Class GARVEVEL_APP
             ' product IDs that select the device.
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
-            ' The wait ends only when DataReceived turns True. DoEvents keeps the form processing
-            ' messages in the meantime.
-            While DataReceived = False
-                Application.DoEvents()
-            End While
+            ' The wait ends when DataReceived turns True; with no reply within ReplyTimeout the
+            ' read stops here.
+            If Not ReplyReceived() Then Exit Sub
             ' line holds the most recent reply text set by PortDataReceived.
             TextBox_ACC_CAL_0.Text = line
             DataReceived = False
@@ -175,9 +194,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = 125
             TextBox_INPUT.AppendText("'S: " & "125" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            While DataReceived = False
-                Application.DoEvents()
-            End While
+            If Not ReplyReceived() Then Exit Sub
             TextBox_ACC_CAL_90.Text = line
             DataReceived = False
             Thread.Sleep(7)
@@ -186,9 +203,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = 126
             TextBox_INPUT.AppendText("'S: " & "126" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            While DataReceived = False
-                Application.DoEvents()
-            End While
+            If Not ReplyReceived() Then Exit Sub
             TextBox_ACC_CAL_180.Text = line
             DataReceived = False
             Thread.Sleep(7)
@@ -197,9 +212,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = 127
             TextBox_INPUT.AppendText("'S: " & "127" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            While DataReceived = False
-                Application.DoEvents()
-            End While
+            If Not ReplyReceived() Then Exit Sub
             TextBox_ACC_CAL_270.Text = line
             DataReceived = False
             Thread.Sleep(7)
@@ -364,9 +377,7 @@ Partial Public Class GARVEVEL_APP
                     BufferOut(1) = 120
                     TextBox_INPUT.AppendText("'S: " & "120" & vbNewLine)
                     HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                    While DataReceived = False
-                        Application.DoEvents()
-                    End While
+                    If Not ReplyReceived() Then Exit Sub
                     TextBox_ACC_CAL_0.Text = line
                     DataReceived = False
                     ' The pause between polls is at least 500 ms. DoEvents keeps clicks working,
@@ -412,9 +423,7 @@ Partial Public Class GARVEVEL_APP
                     BufferOut(1) = 121
                     TextBox_INPUT.AppendText("'S: " & "121" & vbNewLine)
                     HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                    While DataReceived = False
-                        Application.DoEvents()
-                    End While
+                    If Not ReplyReceived() Then Exit Sub
                     TextBox_ACC_CAL_90.Text = line
                     DataReceived = False
                     For i = 0 To 499
@@ -454,9 +463,7 @@ Partial Public Class GARVEVEL_APP
                     BufferOut(1) = 122
                     TextBox_INPUT.AppendText("'S: " & "122" & vbNewLine)
                     HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                    While DataReceived = False
-                        Application.DoEvents()
-                    End While
+                    If Not ReplyReceived() Then Exit Sub
                     TextBox_ACC_CAL_180.Text = line
                     DataReceived = False
                     For i = 0 To 499
@@ -496,9 +503,7 @@ Partial Public Class GARVEVEL_APP
                     BufferOut(1) = 123
                     TextBox_INPUT.AppendText("'S: " & "123" & vbNewLine)
                     HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                    While DataReceived = False
-                        Application.DoEvents()
-                    End While
+                    If Not ReplyReceived() Then Exit Sub
                     TextBox_ACC_CAL_270.Text = line
                     DataReceived = False
                     For i = 0 To 499

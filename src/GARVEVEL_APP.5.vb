@@ -22,11 +22,9 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = &H1E
             TextBox_INPUT.AppendText(("'S: 30" & vbNewLine))
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            ' Returns only once DataReceived turns True; DoEvents keeps the form's messages
-            ' running meanwhile.
-            Do Until DataReceived = True
-                Application.DoEvents()
-            Loop
+            ' Goes on once DataReceived turns True; with no reply within ReplyTimeout the read
+            ' stops here.
+            If Not ReplyReceived() Then Exit Sub
             ' line must hold text for a whole number from 0 to 255; otherwise CByte throws and the
             ' remaining requests are never sent.
             PRIMARY_BYTE0 = CByte(line)
@@ -39,9 +37,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = &H1F
             TextBox_INPUT.AppendText(("'S: 31" & vbNewLine))
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            Do Until DataReceived = True
-                Application.DoEvents()
-            Loop
+            If Not ReplyReceived() Then Exit Sub
             PRIMARY_BYTE1 = CByte(line)
             DataReceived = False
             Threading.Thread.Sleep(7)
@@ -50,9 +46,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = &H20
             TextBox_INPUT.AppendText(("'S: 32" & vbNewLine))
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            Do Until DataReceived = True
-                Application.DoEvents()
-            Loop
+            If Not ReplyReceived() Then Exit Sub
             PRIMARY_BYTE2 = CByte(line)
             DataReceived = False
             Threading.Thread.Sleep(7)
@@ -61,9 +55,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = &H21
             TextBox_INPUT.AppendText(("'S: 33" & vbNewLine))
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            Do Until DataReceived = True
-                Application.DoEvents()
-            Loop
+            If Not ReplyReceived() Then Exit Sub
             PRIMARY_BYTE3 = CByte(line)
             DataReceived = False
             Threading.Thread.Sleep(7)
@@ -72,9 +64,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = &H22
             TextBox_INPUT.AppendText(("'S: 34" & vbNewLine))
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            Do Until DataReceived = True
-                Application.DoEvents()
-            Loop
+            If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE0 = CByte(line)
             DataReceived = False
             Threading.Thread.Sleep(7)
@@ -83,9 +73,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = &H23
             TextBox_INPUT.AppendText(("'S: 35" & vbNewLine))
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            Do Until DataReceived = True
-                Application.DoEvents()
-            Loop
+            If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE1 = CByte(line)
             DataReceived = False
             Threading.Thread.Sleep(7)
@@ -94,9 +82,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = &H24
             TextBox_INPUT.AppendText(("'S: 36" & vbNewLine))
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            Do Until DataReceived = True
-                Application.DoEvents()
-            Loop
+            If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE2 = CByte(line)
             DataReceived = False
             Threading.Thread.Sleep(7)
@@ -105,9 +91,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = &H25
             TextBox_INPUT.AppendText(("'S: 37" & vbNewLine))
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            Do Until DataReceived = True
-                Application.DoEvents()
-            Loop
+            If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE3 = CByte(line)
             DataReceived = False
             Threading.Thread.Sleep(7)
@@ -116,9 +100,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = &H26
             TextBox_INPUT.AppendText(("'S: 38" & vbNewLine))
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            Do Until DataReceived = True
-                Application.DoEvents()
-            Loop
+            If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE4 = CByte(line)
             DataReceived = False
             Threading.Thread.Sleep(7)
@@ -127,9 +109,7 @@ Partial Public Class GARVEVEL_APP
             BufferOut(1) = &H27
             TextBox_INPUT.AppendText(("'S: 39" & vbNewLine))
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            Do Until DataReceived = True
-                Application.DoEvents()
-            Loop
+            If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE5 = CByte(line)
             DataReceived = False
             Threading.Thread.Sleep(7)

@@ -532,12 +532,9 @@ Partial Public Class GARVEVEL_APP
                 TextBox_INPUT.AppendText("'S: 133" & vbNewLine)
                 HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
-                ' DataReceived and line are filled outside this method. This pumps messages with
-                ' no timeout, so if no reply arrives the handler stays here. STOP is not checked
-                ' in this wait.
-                While DataReceived = False
-                    Application.DoEvents()
-                End While
+                ' DataReceived and line are filled outside this method. With no reply within
+                ' ReplyTimeout the run stops here.
+                If Not ReplyReceived() Then Exit Sub
 
                 ' The reply to code 133 is shown as Pb. A reply that Double.Parse cannot read
                 ' throws here, after the button already reads STOP.
@@ -559,9 +556,7 @@ Partial Public Class GARVEVEL_APP
                         HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
                         'While there are no data received, nothing happens
-                        While DataReceived = False
-                            Application.DoEvents()
-                        End While
+                        If Not ReplyReceived() Then Exit Sub
 
                         TextBox_LIVE_ACC.Text = line
                         ' The flag must be cleared right after line is copied and before the next
@@ -599,9 +594,7 @@ Partial Public Class GARVEVEL_APP
                         HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
                         'While there are no data received, nothing happens
-                        While DataReceived = False
-                            Application.DoEvents()
-                        End While
+                        If Not ReplyReceived() Then Exit Sub
 
                         TextBox_LIVE_PRE.Text = line
                         DataReceived = False
@@ -631,9 +624,7 @@ Partial Public Class GARVEVEL_APP
                         HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
                         'While there are no data received, nothing happens
-                        While DataReceived = False
-                            Application.DoEvents()
-                        End While
+                        If Not ReplyReceived() Then Exit Sub
 
                         TextBox_LIVE_ALT.Text = line
                         DataReceived = False

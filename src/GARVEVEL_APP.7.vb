@@ -423,14 +423,10 @@ Partial Public Class GARVEVEL_APP
                 TextBox_INPUT.AppendText("'S: 16" & vbCrLf)
                 HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
-                ' The wait ends only when DataReceived becomes True, and nothing in these handlers
-                ' sets it. DoEvents keeps the form responsive, so handlers for other controls can
-                ' run inside this loop.
-                While DataReceived = False
-
-                    Application.DoEvents()
-
-                End While
+                ' The wait ends when PortDataReceived sets DataReceived, or after ReplyTimeout with
+                ' no reply. DoEvents keeps the form responsive, so handlers for other controls can
+                ' run inside the wait.
+                If Not ReplyReceived() Then Exit Sub
 
                 ' The flag is cleared again so the next wait starts from False.
                 DataReceived = False
@@ -509,11 +505,7 @@ Partial Public Class GARVEVEL_APP
                 TextBox_INPUT.AppendText("'S: 17" & vbCrLf)
                 HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
-                While DataReceived = False
-
-                    Application.DoEvents()
-
-                End While
+                If Not ReplyReceived() Then Exit Sub
 
                 DataReceived = False
 
@@ -533,11 +525,7 @@ Partial Public Class GARVEVEL_APP
                     TextBox_INPUT.AppendText("'S: 18" & vbCrLf)
                     HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
-                    While DataReceived = False
-
-                        Application.DoEvents()
-
-                    End While
+                    If Not ReplyReceived() Then Exit Sub
 
                     DataReceived = False
 
@@ -561,11 +549,7 @@ Partial Public Class GARVEVEL_APP
                 TextBox_INPUT.AppendText("'S: 1" & vbCrLf)
                 HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
-                While DataReceived = False
-
-                    Application.DoEvents()
-
-                End While
+                If Not ReplyReceived() Then Exit Sub
 
                 DataReceived = False
                 Thread.Sleep(100)

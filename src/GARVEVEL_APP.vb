@@ -42,6 +42,10 @@ Partial Public Class GARVEVEL_APP
     Private line As String
     Dim read_bt As Boolean
     Private DataReceived As Boolean
+    ''' <summary>
+    ''' How long ReplyReceived waits for a reply, in ms, before the device counts as not answering.
+    ''' </summary>
+    Private Const ReplyTimeout As Integer = 2000
 
     Private mask As Byte
 

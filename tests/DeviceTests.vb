@@ -19,6 +19,11 @@ Public Class DeviceTests
         Return LogLines().Where(Function(l) l.StartsWith("'S: ")).Select(Function(l) l.Substring(4)).ToArray()
     End Function
 
+    ''' <summary>The device stops answering: its driver raises no more reads.</summary>
+    Private Shared Sub Silence()
+        HIDDLLInterface.hidSetReadNotify(HIDDLLInterface.hidGetHandle(&H1781, &H7EE), False)
+    End Sub
+
     <Fact>
     Public Sub AppliesTheSettingsAndReadsThemBack()
         Start(Memory(Flight))
@@ -49,6 +54,12 @@ Public Class DeviceTests
         Assert.Equal({"30", "31", "32", "33", "34", "35", "36", "37", "38", "39"}, Sent().Skip(16))
         Assert.Equal({2, 4, 3, 6, 1, 0}, {"ComboBox_OUT1", "ComboBox_ONTIME_OUT1", "ComboBox_OUT2", "ComboBox_ONTIME_OUT2", "ComboBox_BACKUP_BEFORE", "ComboBox_BACKUP_AFTER"}.Select(Function(n) Find(Of ComboBox)(n).SelectedIndex))
         Assert.Equal("1000", Find(Of TextBox)("TextBox_OUT1").Text)
+
+        ' With no reply the read stops at its first request and warns.
+        Silence()
+        Click("Button_READ_SETTINGS")
+        Assert.Equal({"SELECT OUTPUT1 FIRE MODE", "USB NOT CONNECTED"}, Shown)
+        Assert.Equal({"30"}, Sent().Skip(26))
     End Sub
 
     <Fact>
@@ -72,6 +83,11 @@ Public Class DeviceTests
         Toggle(live)
         Assert.Equal("2100", boxes(1).Text)
         Assert.Equal(2, Sent().Count(Function(s) s = "121"))
+
+        Silence()
+        Click("Button_READ_ACC")
+        Assert.Equal({"USB NOT CONNECTED"}, Shown)
+        Assert.Equal("124", Sent().Last())
     End Sub
 
     <Fact>
@@ -97,6 +113,12 @@ Public Class DeviceTests
         Assert.Equal({1.5, 14.1, 25.0}, altitude.Points.Select(Function(p) p.YValue))
         Assert.Equal(3, Find(Of Chart)("Chart_ACC").Series("ACC").Points.Count)
         Assert.Equal(3, Find(Of Chart)("Chart_PRE").Series("PRE").Points.Count)
+
+        ' A reply lost while running ends the run with a warning.
+        Once(Function() altitude.Points.Count = 4, AddressOf Silence)
+        Click("Button_RUN")
+        Assert.Equal({"USB NOT CONNECTED"}, Shown)
+        Assert.Equal("RUN", Find(Of Button)("Button_RUN").Text)
     End Sub
 
     <Fact>
