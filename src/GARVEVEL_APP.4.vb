@@ -164,6 +164,9 @@ Partial Public Class GARVEVEL_APP
 
     Private Sub Button_READ_ACC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_READ_ACC.Click
 
+        ' A click that comes in through a wait's DoEvents while replies are awaited, from this read
+        ' or a monitor loop, is ignored, so requests never interleave.
+        If read_bt = True Then Exit Sub
         ' The connection is judged only by Button_BREO_M being green. Nothing else is checked
         ' before writing.
         If Button_BREO_M.BackColor = Color.Green Then
@@ -358,13 +361,15 @@ Partial Public Class GARVEVEL_APP
                 '########################## ACC_CAL_0 ##########################
                 TextBox_ACC_CAL_0.Enabled = True
                 ' These unchecks raise the other boxes' handlers, which end their monitor loops
-                ' and re-enable the two settings buttons. That is why the buttons are disabled
-                ' only after this, in the lines below.
+                ' and re-enable the two settings buttons and Apply. That is why the buttons are
+                ' disabled only after this, in the lines below. Apply would clear read_bt and so
+                ' stall this loop.
                 CheckBox_ACC_CAL_90.Checked = False
                 CheckBox_ACC_CAL_180.Checked = False
                 CheckBox_ACC_CAL_270.Checked = False
                 Button_READ_SETTINGS.Enabled = False
                 Button_APLLY_SETTINGS.Enabled = False
+                Button_APPLY_ACC.Enabled = False
                 read_bt = True
                 DataReceived = False
                 ' Checking another box runs that box's handler from inside this loop's DoEvents
@@ -399,10 +404,11 @@ Partial Public Class GARVEVEL_APP
             End If
         Else
             ' Runs on every uncheck, including the ones other handlers make, so the settings
-            ' buttons come back once monitoring stops.
+            ' buttons and Apply come back once monitoring stops.
             TextBox_ACC_CAL_0.Enabled = False
             Button_READ_SETTINGS.Enabled = True
             Button_APLLY_SETTINGS.Enabled = True
+            Button_APPLY_ACC.Enabled = True
         End If
     End Sub
 
@@ -416,6 +422,7 @@ Partial Public Class GARVEVEL_APP
                 CheckBox_ACC_CAL_270.Checked = False
                 Button_READ_SETTINGS.Enabled = False
                 Button_APLLY_SETTINGS.Enabled = False
+                Button_APPLY_ACC.Enabled = False
                 read_bt = True
                 DataReceived = False
                 While CheckBox_ACC_CAL_90.Checked = True
@@ -443,6 +450,7 @@ Partial Public Class GARVEVEL_APP
             TextBox_ACC_CAL_90.Enabled = False
             Button_READ_SETTINGS.Enabled = True
             Button_APLLY_SETTINGS.Enabled = True
+            Button_APPLY_ACC.Enabled = True
         End If
     End Sub
 
@@ -456,6 +464,7 @@ Partial Public Class GARVEVEL_APP
                 CheckBox_ACC_CAL_90.Checked = False
                 Button_READ_SETTINGS.Enabled = False
                 Button_APLLY_SETTINGS.Enabled = False
+                Button_APPLY_ACC.Enabled = False
                 read_bt = True
                 DataReceived = False
                 While CheckBox_ACC_CAL_180.Checked = True
@@ -483,6 +492,7 @@ Partial Public Class GARVEVEL_APP
             TextBox_ACC_CAL_180.Enabled = False
             Button_READ_SETTINGS.Enabled = True
             Button_APLLY_SETTINGS.Enabled = True
+            Button_APPLY_ACC.Enabled = True
         End If
     End Sub
 
@@ -496,6 +506,7 @@ Partial Public Class GARVEVEL_APP
                 CheckBox_ACC_CAL_0.Checked = False
                 Button_READ_SETTINGS.Enabled = False
                 Button_APLLY_SETTINGS.Enabled = False
+                Button_APPLY_ACC.Enabled = False
                 read_bt = True
                 DataReceived = False
                 While CheckBox_ACC_CAL_270.Checked = True
@@ -523,6 +534,7 @@ Partial Public Class GARVEVEL_APP
             TextBox_ACC_CAL_270.Enabled = False
             Button_READ_SETTINGS.Enabled = True
             Button_APLLY_SETTINGS.Enabled = True
+            Button_APPLY_ACC.Enabled = True
         End If
     End Sub
 

@@ -8,6 +8,9 @@ Partial Public Class GARVEVEL_APP
     ''' options.
     ''' </summary>
     Private Sub Button_READ_SETTINGS_Click(sender As Object, e As EventArgs) Handles Button_READ_SETTINGS.Click
+        ' A second click that comes in through a wait's DoEvents while this read still awaits
+        ' replies is ignored, so the nested read cannot take this one's replies.
+        If read_bt = True Then Exit Sub
         ' The button colour is the only connection test here; any colour other than Green shows
         ' the warning instead.
         If Button_BREO_M.BackColor = Color.Green Then

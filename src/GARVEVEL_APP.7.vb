@@ -532,9 +532,10 @@ Partial Public Class GARVEVEL_APP
                     d = d + 1
 
                     ' line holds the text of the reply that just ended the wait. Exit Sub here
-                    ' returns at once and skips the closing command 1 exchange below.
+                    ' ends the exchange and skips the closing command 1 exchange below.
                     If Microsoft.VisualBasic.Left(line, 3) = "255" Then
 
+                        read_bt = False
                         Exit Sub
 
                     End If

@@ -50,6 +50,8 @@ Public Class DeviceTests
             Find(Of ComboBox)(name).SelectedIndex = 5 Mod Find(Of ComboBox)(name).Items.Count
         Next
         Find(Of TextBox)("TextBox_OUT1").Text = ""
+        ' A second click while the read awaits its replies changes nothing.
+        Once(Function() Sent().Contains("30"), Sub() Click("Button_READ_SETTINGS"))
         Click("Button_READ_SETTINGS")
         Assert.Equal({"30", "31", "32", "33", "34", "35", "36", "37", "38", "39"}, Sent().Skip(16))
         Assert.Equal({2, 4, 3, 6, 1, 0}, {"ComboBox_OUT1", "ComboBox_ONTIME_OUT1", "ComboBox_OUT2", "ComboBox_ONTIME_OUT2", "ComboBox_BACKUP_BEFORE", "ComboBox_BACKUP_AFTER"}.Select(Function(n) Find(Of ComboBox)(n).SelectedIndex))
@@ -79,10 +81,17 @@ Public Class DeviceTests
 
         boxes(1).Text = ""
         Dim live As CheckBox = Find(Of CheckBox)("CheckBox_ACC_CAL_90")
+        ' READ and APPLY while the box is monitored neither send nor stall the monitor loop.
+        Once(Function() Sent().Contains("121"), Sub()
+                                                    Click("Button_READ_ACC")
+                                                    Click("Button_APPLY_ACC")
+                                                End Sub)
         Once(Function() Sent().Count(Function(s) s = "121") = 2, Sub() Toggle(live))
         Toggle(live)
         Assert.Equal("2100", boxes(1).Text)
         Assert.Equal(2, Sent().Count(Function(s) s = "121"))
+        Assert.Equal({"60", "124"}, Sent().Where(Function(s) s = "124" Or s = "60"))
+        Assert.Empty(Shown)
 
         Silence()
         Click("Button_READ_ACC")
