@@ -454,16 +454,18 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
     Private Sub Button_RUN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_RUN.Click
-        ' This runs on every click, including the STOP click that comes in through
-        ' Application.DoEvents while the poll loop below is still running, so pressing STOP also
-        ' resets the extremes. The sentinels sit far outside normal readings, so the first sample
+        ' Only a RUN click resets the extremes; a STOP click, which comes in through
+        ' Application.DoEvents while the poll loop below is still running, leaves them matching the
+        ' Min and Max labels. The sentinels sit far outside normal readings, so the first sample
         ' replaces both min and max. A reading beyond ±1,000,000 would never update them.
-        acc_min = 1000000
-        alt_min = 1000000
-        pre_min = 1000000
-        acc_max = -1000000
-        alt_max = -1000000
-        pre_max = -1000000
+        If Button_RUN.Text = "RUN" Then
+            acc_min = 1000000
+            alt_min = 1000000
+            pre_min = 1000000
+            acc_max = -1000000
+            alt_max = -1000000
+            pre_max = -1000000
+        End If
 
         ' The connection state is read from this button's colour; only green counts as connected.
         If Button_BREO_M.BackColor = Color.Green Then
@@ -648,12 +650,11 @@ Partial Public Class GARVEVEL_APP
                     End If
 
                     Dim w As Double = 0
-                    ' w only takes whole values, so the wait ends only when 500 × the interval
-                    ' text is a whole, non-negative number. For example, 2 gives 1000 passes of at
-                    ' least 1 ms each. The text is parsed again on every pass, so editing it
-                    ' mid-wait changes the target, and text that does not parse throws out of the
-                    ' handler.
-                    While (w <> 500 * Double.Parse(TextBox_LIVE_INTERVAL.Text))
+                    ' The wait runs 500 passes of at least 1 ms for each second of the interval
+                    ' text. For example, 2 gives 1000 passes. The text is read again on every pass,
+                    ' so lowering it mid-wait ends the wait sooner, and text that holds no number,
+                    ' such as an empty box while it is edited, counts as 0.
+                    While (w < 500 * Val(TextBox_LIVE_INTERVAL.Text))
                         Thread.Sleep(1)
                         Application.DoEvents()
                         w += 1

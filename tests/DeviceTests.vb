@@ -123,8 +123,10 @@ Public Class DeviceTests
         Assert.Equal(3, Find(Of Chart)("Chart_ACC").Series("ACC").Points.Count)
         Assert.Equal(3, Find(Of Chart)("Chart_PRE").Series("PRE").Points.Count)
 
-        ' A reply lost while running ends the run with a warning.
-        Once(Function() altitude.Points.Count = 4, AddressOf Silence)
+        ' A fractional interval still ends each wait, and a reply lost while running ends the
+        ' run with a warning.
+        Find(Of TextBox)("TextBox_LIVE_INTERVAL").Text = "0.001"
+        Once(Function() altitude.Points.Count >= 5, AddressOf Silence)
         Click("Button_RUN")
         Assert.Equal({"USB NOT CONNECTED"}, Shown)
         Assert.Equal("RUN", Find(Of Button)("Button_RUN").Text)
