@@ -239,6 +239,12 @@ Partial Public Class GARVEVEL_APP
         If Button_BREO_M.BackColor = Color.Green Then
             'CMD CODE
 
+            ' Each value is sent as two bytes, so all four boxes must hold a whole number from 0 to
+            ' 65535 before the first write.
+            If Not (UShort.TryParse(TextBox_ACC_CAL_0.Text, Nothing) And UShort.TryParse(TextBox_ACC_CAL_90.Text, Nothing) And UShort.TryParse(TextBox_ACC_CAL_180.Text, Nothing) And UShort.TryParse(TextBox_ACC_CAL_270.Text, Nothing)) Then
+                MsgBox("ENTER ACCELEROMETER CALIBRATION VALUES", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
+                Exit Sub
+            End If
             '########################## ACC_CAL_0 ##########################
             ACC_CAL_0 = CUInt(TextBox_ACC_CAL_0.Text)
             bytes = BitConverter.GetBytes(ACC_CAL_0)
@@ -253,8 +259,8 @@ Partial Public Class GARVEVEL_APP
             BufferOut(0) = 0
             ' Only the low two bytes of the UInteger are sent, low byte first, because
             ' BitConverter on Windows is little-endian. Example: 1000 = &H3E8 sends 232, then 3 at
-            ' the next data step. Values above 65535 lose their upper bits, so 70000 = &H11170
-            ' arrives as 4464.
+            ' the next data step. Values above 65535 would lose their upper bits, so 70000 =
+            ' &H11170 would arrive as 4464; they were refused above.
             BufferOut(1) = bytes(0)
             TextBox_INPUT.AppendText("'S: " & bytes(0).ToString & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))

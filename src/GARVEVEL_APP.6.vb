@@ -44,7 +44,7 @@ Partial Public Class GARVEVEL_APP
             Dim result As MsgBoxResult = MsgBox("SELECT OUTPUT1 FIRE MODE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
 
             ' With OkOnly the box can only return Ok, so each failed selection check exits. All
-            ' combo-box checks run before the first write, so a missing selection sends nothing.
+            ' checks run before the first write, so a missing selection or value sends nothing.
             If result = MsgBoxResult.Ok Then
                 Exit Sub
             End If
@@ -107,6 +107,13 @@ Partial Public Class GARVEVEL_APP
                     Exit Sub
                 End If
             End If
+        End If
+
+        ' BT OUTPUT 1 PULSE WIDTH in uS, sent as two bytes: an enabled box must hold a whole number
+        ' from 0 to 65535.
+        If (TextBox_OUT1.Enabled = True) And Not UShort.TryParse(TextBox_OUT1.Text, Nothing) Then
+            MsgBox("ENTER OUTPUT1 FIRE MODE VALUE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
+            Exit Sub
         End If
 
         ' BT OUTPUT 2 ADDRESS 1  FIRE MODE BYTE [0]
@@ -205,6 +212,12 @@ Partial Public Class GARVEVEL_APP
             End If
         End If
 
+        ' BT OUTPUT 2 PULSE WIDTH, as for output 1.
+        If (TextBox_OUT2.Enabled = True) And Not UShort.TryParse(TextBox_OUT2.Text, Nothing) Then
+            MsgBox("ENTER OUTPUT2 FIRE MODE VALUE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
+            Exit Sub
+        End If
+
         ' BT OUTPUT 2 BACKUP MODE BEFORE APOGEE
         If (Me.ComboBox_BACKUP_BEFORE.SelectedIndex >= 0) Then
             If (Me.ComboBox_BACKUP_BEFORE.SelectedIndex = 0) Then
@@ -262,16 +275,15 @@ Partial Public Class GARVEVEL_APP
 
         'BT OUTPUT 1 ADDRESS 2 BYTE [1] AND [2]
         If (TextBox_OUT1.Enabled = True) Then
-            ' Leaving here after an empty box comes after the fire-mode pair (code 20) has been
-            ' sent, so the device already holds the new mode.
+            ' An empty box was refused before the first write, so the Else below is not reached.
             If TextBox_OUT1.Text <> "" Then
                 'units in uS
                 temp_uint = CType(TextBox_OUT1.Text, UInteger)
                 ' BitConverter gives the four bytes of temp_uint in machine order, little-endian
                 ' on x86 Windows, and only the low two are sent. For example, 5120 is 0x1400, so
                 ' byte 1 gets 0 and byte 2 gets 20. 70000 would arrive as 4464, since bits above
-                ' 16 are dropped. Text that is not a number or is negative throws in the
-                ' conversion above, after earlier settings have already been written.
+                ' 16 are dropped, which is why such values, and text that is no whole number from
+                ' 0 to 65535, were refused before the first write.
                 bytes = BitConverter.GetBytes(temp_uint)
                 PRIMARY_BYTE1 = bytes(0)
                 PRIMARY_BYTE2 = bytes(1)
@@ -339,8 +351,7 @@ Partial Public Class GARVEVEL_APP
 
         'BT OUTPUT 2 ADDRESS 2 BYTE [1] AND [2]
         If (TextBox_OUT2.Enabled = True) Then
-            ' By this point all of output 1's writes have gone out. Leaving here updates output 1
-            ' on the device but not output 2 or the backup modes.
+            ' An empty box was refused before the first write, so the Else below is not reached.
             If TextBox_OUT2.Text <> "" Then
                 'units in uS
                 temp_uint = CType(TextBox_OUT2.Text, UInteger)

@@ -36,13 +36,19 @@ Public Class DeviceTests
 
         Find(Of ComboBox)("ComboBox_OUT1").SelectedIndex = 2
         Assert.True(Find(Of TextBox)("TextBox_OUT1").Enabled)
-        Find(Of TextBox)("TextBox_OUT1").Text = "1000"
         Find(Of ComboBox)("ComboBox_ONTIME_OUT1").SelectedIndex = 4
         Find(Of ComboBox)("ComboBox_OUT2").SelectedIndex = 3
         Assert.False(Find(Of TextBox)("TextBox_OUT2").Enabled)
         Find(Of ComboBox)("ComboBox_ONTIME_OUT2").SelectedIndex = 6
         Find(Of ComboBox)("ComboBox_BACKUP_BEFORE").SelectedIndex = 1
         Find(Of ComboBox)("ComboBox_BACKUP_AFTER").SelectedIndex = 0
+        ' A pulse width that two bytes cannot hold sends nothing.
+        Find(Of TextBox)("TextBox_OUT1").Text = "70000"
+        Click("Button_APLLY_SETTINGS")
+        Assert.Equal("ENTER OUTPUT1 FIRE MODE VALUE", Shown.Last())
+        Assert.Empty(Sent())
+
+        Find(Of TextBox)("TextBox_OUT1").Text = "1000"
         Click("Button_APLLY_SETTINGS")
         Assert.Equal({"20", "2", "21", "232", "22", "3", "23", "4", "24", "3", "27", "6", "28", "1", "29", "0"}, Sent())
 
@@ -60,7 +66,7 @@ Public Class DeviceTests
         ' With no reply the read stops at its first request and warns.
         Silence()
         Click("Button_READ_SETTINGS")
-        Assert.Equal({"SELECT OUTPUT1 FIRE MODE", "USB NOT CONNECTED"}, Shown)
+        Assert.Equal({"SELECT OUTPUT1 FIRE MODE", "ENTER OUTPUT1 FIRE MODE VALUE", "USB NOT CONNECTED"}, Shown)
         Assert.Equal({"30"}, Sent().Skip(26))
     End Sub
 
@@ -69,7 +75,13 @@ Public Class DeviceTests
         Start(Memory(Flight))
         Click("RadioButton_SETTINGS")
         Dim boxes = {"TextBox_ACC_CAL_0", "TextBox_ACC_CAL_90", "TextBox_ACC_CAL_180", "TextBox_ACC_CAL_270"}.Select(Function(n) Find(Of TextBox)(n)).ToArray()
-        boxes(0).Text = "1000" : boxes(1).Text = "2100" : boxes(2).Text = "255" : boxes(3).Text = "65535"
+        boxes(0).Text = "1000" : boxes(1).Text = "2100" : boxes(2).Text = "255" : boxes(3).Text = ""
+        Click("Button_APPLY_ACC")
+        Assert.Equal({"ENTER ACCELEROMETER CALIBRATION VALUES"}, Shown)
+        Assert.Empty(Sent())
+        Shown.Clear()
+
+        boxes(3).Text = "65535"
         Click("Button_APPLY_ACC")
         Assert.Equal({"60", "232", "61", "3", "62", "52", "63", "8", "64", "255", "65", "0", "66", "255", "67", "255"}, Sent())
 
