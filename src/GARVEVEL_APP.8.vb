@@ -367,17 +367,19 @@ Partial Public Class GARVEVEL_APP
 
         Next
         ' Launch and landing speeds are pinned to 0, and their neighbours get the midpoint,
-        ' because the fit loop skips two rows at each end. Row start + 1 becomes half of row start
-        ' + 2.
+        ' because the fit loop skips two rows at each end. Each end is pinned before its neighbour
+        ' reads it, so row start + 1 becomes half of row start + 2.
         dt_vel.Rows(start_alt + 0)(10) = 0
         dt_vel.Rows(start_alt + 1)(10) = (dt_vel.Rows(start_alt + 0)(10) + dt_vel.Rows(start_alt + 2)(10)) / 2
-        dt_vel.Rows(end_alt - 1)(10) = (dt_vel.Rows(end_alt - 0)(10) + dt_vel.Rows(end_alt - 2)(10)) / 2
         dt_vel.Rows(end_alt - 0)(10) = 0
+        dt_vel.Rows(end_alt - 1)(10) = (dt_vel.Rows(end_alt - 0)(10) + dt_vel.Rows(end_alt - 2)(10)) / 2
 
         'vel_acc
         start_vel = start_acc
         end_vel = end_acc
         vel_acc = 0
+        ' Emptied first, so rows from an earlier plot's range do not lead the integration.
+        dt_vel_acc.Clear()
         For i = start_acc To end_acc
             dt_vel_acc.Rows.Add(Double.Parse(dt_acc.Rows(i)(1)))
         Next
@@ -568,7 +570,9 @@ Partial Public Class GARVEVEL_APP
                 a1 = a1 + Double.Parse(dt_acc.Rows(i)(1))
 
             Next
-            a2 = Math.Round(a1 / (burnout_position - start_acc), 2)
+            ' The sum covers launch through burnout inclusive, so it holds one more sample than
+            ' their difference.
+            a2 = Math.Round(a1 / (burnout_position - start_acc + 1), 2)
             Label_Gavg.Text = "Gavg=" + a2.ToString + " g"
             ' dt_alt, dt_acc and dt_vel are indexed by the same absolute row, so the three logs
             ' must be aligned sample for sample.
@@ -609,6 +613,9 @@ Partial Public Class GARVEVEL_APP
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' These two may still be table rows, not point indexes, so they mark nothing.
+            max_acc_position = 0
+            burnout_position = 0
         End Try
 
         ' Point k is the same sample in all four charts because each series was filled from the

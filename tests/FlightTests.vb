@@ -84,7 +84,7 @@ Public Class FlightTests
         Click("Button_PLOT")
 
         Assert.Equal({"Xsp=9", "Xep=49", "ALmax=100 m", "Tasc=0.5 sec", "Tdes=0.5 sec", "Vasc=200 m/sec", "ALffo=90 m", "Tffo=0.55 sec",
-                      "ALfso=30 m", "Tfso=0.85 sec", "Gmax=12.5 g", "Tgmax=0.1 sec", "ALgma=20 m", "Gavg=5.44 g", "Tbo=0.2 sec", "ALbo=40 m"},
+                      "ALfso=30 m", "Tfso=0.85 sec", "Gmax=12.5 g", "Tgmax=0.1 sec", "ALgma=20 m", "Gavg=4.83 g", "Tbo=0.2 sec", "ALbo=40 m"},
                      {"Xsp", "Xep", "ALmax", "Tasc", "Tdes", "Vasc", "ALffo", "Tffo", "ALfso", "Tfso", "Gmax", "Tgmax", "ALgma", "Gavg", "Tbo", "ALbo"}.Select(AddressOf Result))
         For Each chart In Charts
             Assert.Equal(41, Points(chart).Count)
@@ -95,10 +95,15 @@ Public Class FlightTests
         Assert.Equal(100, Points("ALT")(20).YValue)
 
         Find(Of TextBox)("TextBox_Xmin").Text = "5"
-        Find(Of TextBox)("TextBox_Xmax").Text = "55"
+        Find(Of TextBox)("TextBox_Xmax").Text = "45"
         Click("Button_PLOT")
-        Assert.Equal({"Xsp=5", "Xep=55", "ALmax=100 m"}, {"Xsp", "Xep", "ALmax"}.Select(AddressOf Result))
-        Assert.Equal(51, Points("ALT").Count)
+        Assert.Equal({"Xsp=5", "Xep=45", "ALmax=100 m"}, {"Xsp", "Xep", "ALmax"}.Select(AddressOf Result))
+        Assert.Equal(41, Points("ALT").Count)
+        ' The speeds of a second plot with another range are those of a first plot with that range.
+        Dim speeds() As Double = Points("VEL").Select(Function(p) p.YValue).ToArray()
+        Open(FlightFile(Flight()))
+        Click("Button_PLOT")
+        Assert.Equal(speeds, Points("VEL").Select(Function(p) p.YValue))
     End Sub
 
     <Fact>
