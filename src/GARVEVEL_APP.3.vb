@@ -177,13 +177,12 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
     Public Sub OnRead(ByVal pHandle1 As Integer)
+        ' Only a read that succeeded is passed on, so a failed one never repeats the previous
+        ' TempBuffer as new data.
         If hidRead(pHandle1, BufferIn(0)) Then
             PassBuffer()
+            PortDataReceived()
         End If
-
-        ' This runs whether or not hidRead succeeded, so on a failed read it sees the TempBuffer
-        ' from the previous read.
-        PortDataReceived()
     End Sub
 
 

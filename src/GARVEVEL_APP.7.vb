@@ -471,6 +471,8 @@ Partial Public Class GARVEVEL_APP
         ' Date parts are not zero-padded, so hour 9, minute 5 and second 2 end the name with
         ' _9_5_2. Two captures within the same second write to the same file.
         FileImg.Save(System.IO.Directory.GetCurrentDirectory & System.IO.Path.DirectorySeparatorChar & "BREO_M_" & System.DateTime.Now.Year & "_" & System.DateTime.Now.Month & "_" & System.DateTime.Now.Day & "_" & System.DateTime.Now.Hour & "_" & System.DateTime.Now.Minute & "_" & System.DateTime.Now.Second & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+        Gr.Dispose()
+        FileImg.Dispose()
         Process.Start("explorer.exe", System.IO.Directory.GetCurrentDirectory)
 
     End Sub
@@ -769,6 +771,13 @@ Partial Public Class GARVEVEL_APP
 
                 ' Passing False overwrites an existing file instead of appending to it.
                 My.Computer.FileSystem.WriteAllText(saveFileDialog1.FileName, SaveString, False)
+
+            Else
+
+                ' A cancelled dialog writes nothing, so no FILE SAVED message follows.
+                RadioButton1.Checked = True
+
+                Exit Sub
 
             End If
 

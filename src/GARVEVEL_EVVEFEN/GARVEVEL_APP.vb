@@ -41,44 +41,45 @@ Partial Public Class GARVEVEL_APP
 
                     OpenString = ""
 
-                    Dim objReader As New System.IO.StreamReader(OpenFileDialog1.FileName)
-                    ' Seeded with a line starting with an apostrophe so the loop is entered,
-                    ' nothing is parsed on the first pass, and the first real line is read.
-                    line = "''''"
+                    Using objReader As New System.IO.StreamReader(OpenFileDialog1.FileName)
+                        ' Seeded with a line starting with an apostrophe so the loop is entered,
+                        ' nothing is parsed on the first pass, and the first real line is read.
+                        line = "''''"
 
-                    ' Stops at the first blank line or at end of file, since ReadLine's Nothing
-                    ' compares equal to "".
-                    Do While line <> ""
+                        ' Stops at the first blank line or at end of file, since ReadLine's Nothing
+                        ' compares equal to "".
+                        Do While line <> ""
 
-                        System.Windows.Forms.Application.DoEvents()
+                            System.Windows.Forms.Application.DoEvents()
 
-                        If Microsoft.VisualBasic.Left(line, 1) <> "'" Then
+                            If Microsoft.VisualBasic.Left(line, 1) <> "'" Then
 
-                            OpenString = OpenString & "'R: D;" & line & Chr(13) & Chr(10)
+                                OpenString = OpenString & "'R: D;" & line & Chr(13) & Chr(10)
 
-                            CH = line.Split(StringSeparators, StringSplitOptions.None)
+                                CH = line.Split(StringSeparators, StringSplitOptions.None)
 
-                            ' Each data line needs at least seven separated fields; field 0 is
-                            ' never used, and a shorter line throws into the Catch.
-                            dt_alt.Rows.Add(CH(1), CH(2), CH(5), CH(6))
-                            dt_pre.Rows.Add(CH(1), CH(3))
-                            dt_acc.Rows.Add(CH(1), CH(4))
+                                ' Each data line needs at least seven separated fields; field 0 is
+                                ' never used, and a shorter line throws into the Catch, which
+                                ' Using leaves with the reader closed.
+                                dt_alt.Rows.Add(CH(1), CH(2), CH(5), CH(6))
+                                dt_pre.Rows.Add(CH(1), CH(3))
+                                dt_acc.Rows.Add(CH(1), CH(4))
 
-                            line = objReader.ReadLine
+                                line = objReader.ReadLine
 
-                        Else
-                            line = objReader.ReadLine
-                        End If
+                            Else
+                                line = objReader.ReadLine
+                            End If
 
-                        'progress bar
-                        If lineCounter Mod Math.Round(lineCount / 100, 0) = 0 Then
-                            TextBox_Progress.Text = (lineCounter / Math.Round(lineCount / 100, 0)).ToString & " %"
-                        End If
-                        lineCounter = lineCounter + 1
+                            'progress bar
+                            If lineCounter Mod Math.Round(lineCount / 100, 0) = 0 Then
+                                TextBox_Progress.Text = (lineCounter / Math.Round(lineCount / 100, 0)).ToString & " %"
+                            End If
+                            lineCounter = lineCounter + 1
 
-                    Loop
+                        Loop
 
-                    objReader.Close()
+                    End Using
                     TextBox_Progress.Visible = False
 
                     TextBox_INPUT.AppendText(OpenString)
