@@ -30,6 +30,10 @@ Partial Public Class GARVEVEL_APP
     ''' </summary>
     Private Sub TextBox_Ymin_TextChanged_1(sender As Object, e As EventArgs) Handles TextBox_Ymin.TextChanged
 
+        ' A box that holds only part of a number, such as "-" or ".", leaves the axes alone until
+        ' it parses.
+        If (TextBox_Ymin.Text <> "" And Not Double.TryParse(TextBox_Ymin.Text, Nothing)) Or (TextBox_Ymax.Text <> "" And Not Double.TryParse(TextBox_Ymax.Text, Nothing)) Then Exit Sub
+
         'ALTITUDE 
         If TextBox_Ymax.Text <> "" And TextBox_Ymin.Text <> "" Then
 
@@ -213,6 +217,10 @@ Partial Public Class GARVEVEL_APP
     ''' series maximum plus 2, so alt_max 350 becomes 352.
     ''' </summary>
     Private Sub TextBox_Ymax_TextChanged_1(sender As Object, e As EventArgs) Handles TextBox_Ymax.TextChanged
+
+        ' A box that holds only part of a number, such as "-" or ".", leaves the axes alone until
+        ' it parses.
+        If (TextBox_Ymin.Text <> "" And Not Double.TryParse(TextBox_Ymin.Text, Nothing)) Or (TextBox_Ymax.Text <> "" And Not Double.TryParse(TextBox_Ymax.Text, Nothing)) Then Exit Sub
 
         'ALTITUDE 
         If TextBox_Ymax.Text <> "" And TextBox_Ymin.Text <> "" Then

@@ -133,14 +133,14 @@ Partial Public Class GARVEVEL_APP
         End If
 
 
-        ' A manual range overrides the detected one and applies to all three series alike. The
-        ' text must be a whole row index, or Int32.Parse throws outside the Try below.
-        If (TextBox_Xmin.Text <> "") Then
+        ' A manual range overrides the detected one and applies to all three series alike. Text
+        ' that is no whole row index, such as a time, keeps the detected one.
+        If Int32.TryParse(TextBox_Xmin.Text, Nothing) Then
             start_acc = Int32.Parse(TextBox_Xmin.Text)
             start_alt = Int32.Parse(TextBox_Xmin.Text)
             start_pre = Int32.Parse(TextBox_Xmin.Text)
         End If
-        If (TextBox_Xmax.Text <> "") Then
+        If Int32.TryParse(TextBox_Xmax.Text, Nothing) Then
             end_acc = Int32.Parse(TextBox_Xmax.Text)
             end_alt = Int32.Parse(TextBox_Xmax.Text)
             end_pre = Int32.Parse(TextBox_Xmax.Text)
@@ -226,13 +226,13 @@ Partial Public Class GARVEVEL_APP
             End If
             ' Axis limits are reassigned on every pass, and only the last pass, with the full min
             ' and max, counts. They get 2 units of padding on each side unless the user gave
-            ' limits, and the same Ymin and Ymax boxes drive all four charts.
-            If TextBox_Ymin.Text <> "" Then
+            ' limits that parse, and the same Ymin and Ymax boxes drive all four charts.
+            If Double.TryParse(TextBox_Ymin.Text, Nothing) Then
                 Chart_ALT.ChartAreas("ALT").AxisY.Minimum = Double.Parse(TextBox_Ymin.Text)
             Else
                 Chart_ALT.ChartAreas("ALT").AxisY.Minimum = alt_min - 2
             End If
-            If TextBox_Ymax.Text <> "" Then
+            If Double.TryParse(TextBox_Ymax.Text, Nothing) Then
                 Chart_ALT.ChartAreas("ALT").AxisY.Maximum = Double.Parse(TextBox_Ymax.Text)
             Else
                 Chart_ALT.ChartAreas("ALT").AxisY.Maximum = alt_max + 2
@@ -463,12 +463,12 @@ Partial Public Class GARVEVEL_APP
                 vel_min = Double.Parse(dt_vel.Rows(i)(10))
 
             End If
-            If TextBox_Ymin.Text <> "" Then
+            If Double.TryParse(TextBox_Ymin.Text, Nothing) Then
                 Chart_VEL.ChartAreas("VEL").AxisY.Minimum = Double.Parse(TextBox_Ymin.Text)
             Else
                 Chart_VEL.ChartAreas("VEL").AxisY.Minimum = vel_min - 2
             End If
-            If TextBox_Ymax.Text <> "" Then
+            If Double.TryParse(TextBox_Ymax.Text, Nothing) Then
                 Chart_VEL.ChartAreas("VEL").AxisY.Maximum = Double.Parse(TextBox_Ymax.Text)
             Else
                 Chart_VEL.ChartAreas("VEL").AxisY.Maximum = vel_max + 2
@@ -491,12 +491,12 @@ Partial Public Class GARVEVEL_APP
                 pre_min = Double.Parse(dt_pre.Rows(i)(1))
 
             End If
-            If TextBox_Ymin.Text <> "" Then
+            If Double.TryParse(TextBox_Ymin.Text, Nothing) Then
                 Chart_PRE.ChartAreas("PRE").AxisY.Minimum = Double.Parse(TextBox_Ymin.Text)
             Else
                 Chart_PRE.ChartAreas("PRE").AxisY.Minimum = pre_min - 2
             End If
-            If TextBox_Ymax.Text <> "" Then
+            If Double.TryParse(TextBox_Ymax.Text, Nothing) Then
                 Chart_PRE.ChartAreas("PRE").AxisY.Maximum = Double.Parse(TextBox_Ymax.Text)
             Else
                 Chart_PRE.ChartAreas("PRE").AxisY.Maximum = pre_max + 2
@@ -595,12 +595,12 @@ Partial Public Class GARVEVEL_APP
                     acc_min = Double.Parse(dt_acc.Rows(i)(1))
 
                 End If
-                If TextBox_Ymin.Text <> "" Then
+                If Double.TryParse(TextBox_Ymin.Text, Nothing) Then
                     Chart_ACC.ChartAreas("ACC").AxisY.Minimum = Double.Parse(TextBox_Ymin.Text)
                 Else
                     Chart_ACC.ChartAreas("ACC").AxisY.Minimum = acc_min - 2
                 End If
-                If TextBox_Ymax.Text <> "" Then
+                If Double.TryParse(TextBox_Ymax.Text, Nothing) Then
                     Chart_ACC.ChartAreas("ACC").AxisY.Maximum = Double.Parse(TextBox_Ymax.Text)
                 Else
                     Chart_ACC.ChartAreas("ACC").AxisY.Maximum = acc_max + 2

@@ -129,10 +129,23 @@ Public Class FlightTests
 
         Find(Of TextBox)("TextBox_Ymax").Text = ""
         Find(Of TextBox)("TextBox_Ymin").Text = ""
-        For k = 0 To Charts.Length - 1
-            Dim values = Points(Charts(k)).Select(Function(p) p.YValue)
-            Assert.Equal({values.Min() - 2, values.Max() + 2}, {axes(k).Minimum, axes(k).Maximum})
-        Next
+        Dim fitTheData As Action = Sub()
+                                       For k = 0 To Charts.Length - 1
+                                           Dim values = Points(Charts(k)).Select(Function(p) p.YValue)
+                                           Assert.Equal({values.Min() - 2, values.Max() + 2}, {axes(k).Minimum, axes(k).Maximum})
+                                       Next
+                                   End Sub
+        fitTheData()
+
+        ' Part of a number, as while it is typed, leaves the axes alone, and PLOT takes it, or a
+        ' time in Xmin, as no limit.
+        Find(Of TextBox)("TextBox_Ymin").Text = "-"
+        Find(Of TextBox)("TextBox_Ymax").Text = "."
+        fitTheData()
+        Find(Of TextBox)("TextBox_Xmin").Text = "0.5"
+        Click("Button_PLOT")
+        Assert.Equal("Xsp=9", Result("Xsp"))
+        fitTheData()
     End Sub
 
     <Fact>
