@@ -7,10 +7,11 @@ Partial Public Class GARVEVEL_APP
     ''' <summary>
     ''' Recomputes every chart and result label from dt_alt, dt_acc and dt_pre. The code takes rows
     ''' of all three as 0.025 s apart and sharing one index. It reads rows 0 to 5 unconditionally,
-    ''' so the log needs at least six rows.
+    ''' so with fewer than six rows, as before any flight file is opened, it plots nothing.
     ''' </summary>
     Private Sub Button_PLOT_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_PLOT.Click
 
+        If dt_alt.Rows.Count < 6 Then Exit Sub
 
         ' Cleared so a second click does not append to the previous plot.
         Chart_ACC.Series("ACC").Points.Clear()

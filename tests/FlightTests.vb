@@ -80,6 +80,9 @@ Public Class FlightTests
     <Fact>
     Public Sub PlotsTheFlight()
         Start()
+        ' Before a flight is opened there is nothing to plot.
+        Click("Button_PLOT")
+        Assert.Equal("Xsp=", Result("Xsp"))
         Open(FlightFile(Flight()))
         Click("Button_PLOT")
 
