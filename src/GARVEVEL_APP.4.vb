@@ -18,8 +18,8 @@ Partial Public Class GARVEVEL_APP
             line = System.Text.Encoding.ASCII.GetString(TempBuffer)
             TextBox_INPUT.AppendText("'R: " & line)
             TextBox_INPUT.AppendText(vbNewLine)
-            ' The wait loops spin until this turns True, then take line as the reply to the
-            ' request they sent.
+            ' ReplyReceived waits until this turns True, and its caller then takes line as the
+            ' reply to the request it sent.
             DataReceived = True
         End If
     End Sub
