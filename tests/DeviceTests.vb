@@ -57,7 +57,7 @@ Public Class DeviceTests
         Next
         Find(Of TextBox)("TextBox_OUT1").Text = ""
         ' A second click while the read awaits its replies changes nothing.
-        Once(Function() Sent().Contains("30"), Sub() Click("Button_READ_SETTINGS"))
+        Once(Function() Sent().Contains("30") AndAlso Not Sent().Contains("39"), Sub() Click("Button_READ_SETTINGS"))
         Click("Button_READ_SETTINGS")
         Assert.Equal({"30", "31", "32", "33", "34", "35", "36", "37", "38", "39"}, Sent().Skip(16))
         Assert.Equal({2, 4, 3, 6, 1, 0}, {"ComboBox_OUT1", "ComboBox_ONTIME_OUT1", "ComboBox_OUT2", "ComboBox_ONTIME_OUT2", "ComboBox_BACKUP_BEFORE", "ComboBox_BACKUP_AFTER"}.Select(Function(n) Find(Of ComboBox)(n).SelectedIndex))
