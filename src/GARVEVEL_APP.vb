@@ -17,16 +17,16 @@ Partial Public Class GARVEVEL_APP
     Private Const BufferInSize As Integer = 64
     Private Const BufferOutSize As Integer = 64
     ''' <summary>
-    ''' VB array bounds are upper indices, so BufferIn(64) and BufferOut(64) hold 65 bytes each
-    ''' (indices 0 to 64). That is one more than BufferInSize and BufferOutSize, so any code that
-    ''' sizes a transfer must choose deliberately between the constant and the array Length.
+    ''' VB array bounds are upper indices, so BufferIn and BufferOut hold 65 bytes each (indices 0
+    ''' to 64). That is one more than BufferInSize and BufferOutSize, so any code that sizes a
+    ''' transfer must choose deliberately between the constant and the array Length.
     ''' </summary>
-    Private BufferIn(64) As Byte
-    Private BufferOut(64) As Byte
+    Private BufferIn(BufferInSize) As Byte
+    Private BufferOut(BufferOutSize) As Byte
     ''' <summary>
     ''' Same rule as the buffers above: this holds 65 bytes, indices 0 to 64.
     ''' </summary>
-    Dim TempBuffer(64) As Byte
+    Dim TempBuffer(BufferInSize) As Byte
 
     ''' <summary>
     ''' These loop counters are form fields, not locals, so every method sees the same value. If a
