@@ -10,7 +10,7 @@ Partial Public Class GARVEVEL_APP
     Inherits System.Windows.Forms.Form
 
     'This sub is called as the form loads
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub GARVEVEL_APP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Check if already an instance is running
         'in your start up sub. Either your_main_form_load or sub_main.
@@ -131,7 +131,7 @@ Partial Public Class GARVEVEL_APP
 
     End Sub
 
-    Private Sub Form1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub GARVEVEL_APP_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' The HID connection is released before the mutex, so a new copy cannot start while this
         ' one still holds the device.
         DisconnectFromHID()
