@@ -41,11 +41,9 @@ Partial Public Class GARVEVEL_APP
                 PRIMARY_BYTE0 = 6
             End If
         Else
-            Dim result As MsgBoxResult = MsgBox("SELECT OUTPUT1 FIRE MODE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
-
             ' With OkOnly the box can only return Ok, so each failed selection check exits. All
             ' checks run before the first write, so a missing selection or value sends nothing.
-            If result = MsgBoxResult.Ok Then
+            If MsgBox("SELECT OUTPUT1 FIRE MODE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -101,9 +99,7 @@ Partial Public Class GARVEVEL_APP
                 Else
                 End If
             Else
-                Dim result As MsgBoxResult = MsgBox("SELECT OUTPUT1 ON TIME", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
-
-                If result = MsgBoxResult.Ok Then
+                If MsgBox("SELECT OUTPUT1 ON TIME", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok Then
                     Exit Sub
                 End If
             End If
@@ -146,9 +142,7 @@ Partial Public Class GARVEVEL_APP
 
             End If
         Else
-            Dim result As MsgBoxResult = MsgBox("SELECT OUTPUT2 FIRE MODE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
-
-            If result = MsgBoxResult.Ok Then
+            If MsgBox("SELECT OUTPUT2 FIRE MODE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -204,9 +198,7 @@ Partial Public Class GARVEVEL_APP
 
                 End If
             Else
-                Dim result As MsgBoxResult = MsgBox("SELECT OUTPUT2 ON TIME", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
-
-                If result = MsgBoxResult.Ok Then
+                If MsgBox("SELECT OUTPUT2 ON TIME", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok Then
                     Exit Sub
                 End If
             End If
@@ -228,9 +220,7 @@ Partial Public Class GARVEVEL_APP
             End If
         Else
             'BACKUP BEFORE Option was not selected
-            Dim result As MsgBoxResult = MsgBox("SELECT OUTPUT2 BACKUP MODE BEFORE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
-
-            If result = MsgBoxResult.Ok Then
+            If MsgBox("SELECT OUTPUT2 BACKUP MODE BEFORE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -245,9 +235,7 @@ Partial Public Class GARVEVEL_APP
             End If
         Else
             'BACKUP AFTER Option was not selected
-            Dim result As MsgBoxResult = MsgBox("SELECT OUTPUT2 BACKUP MODE AFTER", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
-
-            If result = MsgBoxResult.Ok Then
+            If MsgBox("SELECT OUTPUT2 BACKUP MODE AFTER", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -314,9 +302,7 @@ Partial Public Class GARVEVEL_APP
                 Thread.Sleep(7)
 
             Else
-                Dim result As MsgBoxResult = MsgBox("ENTER OUTPUT1 FIRE MODE VALUE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
-
-                If result = MsgBoxResult.Ok Then
+                If MsgBox("ENTER OUTPUT1 FIRE MODE VALUE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok Then
                     Exit Sub
                 End If
             End If
@@ -386,9 +372,7 @@ Partial Public Class GARVEVEL_APP
                 Thread.Sleep(7)
 
             Else
-                Dim result As MsgBoxResult = MsgBox("ENTER OUTPUT2 FIRE MODE VALUE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
-
-                If result = MsgBoxResult.Ok Then
+                If MsgBox("ENTER OUTPUT2 FIRE MODE VALUE", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok Then
                     Exit Sub
                 End If
             End If
@@ -551,7 +535,7 @@ Partial Public Class GARVEVEL_APP
 
                 ' The reply to code 133 is shown as Pb. A reply that Double.Parse cannot read
                 ' throws here, after the button already reads STOP.
-                CheckBox_ALT_LIVE.Text = "ALTITUDE (m) Pb=" & (Double.Parse(line)).ToString
+                CheckBox_ALT_LIVE.Text = "ALTITUDE (m) Pb=" & Double.Parse(line).ToString
 
                 DataReceived = False
 
@@ -686,9 +670,7 @@ Partial Public Class GARVEVEL_APP
             End If
 
         Else
-            Dim result As MsgBoxResult = MsgBox("USB NOT CONNECTED", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE")
-
-            If result = MsgBoxResult.Ok Then
+            If MsgBox("USB NOT CONNECTED", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If

@@ -23,7 +23,7 @@ Partial Public Class GARVEVEL_APP
             ' &H1E is 30, matching the logged "S: 30"; each following request raises this by one,
             ' up to &H27, which is 39.
             BufferOut(1) = &H1E
-            TextBox_INPUT.AppendText(("'S: 30" & vbNewLine))
+            TextBox_INPUT.AppendText("'S: 30" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             ' Goes on once DataReceived turns True; with no reply within ReplyTimeout the read
             ' stops here.
@@ -38,7 +38,7 @@ Partial Public Class GARVEVEL_APP
 
             BufferOut(0) = 0
             BufferOut(1) = &H1F
-            TextBox_INPUT.AppendText(("'S: 31" & vbNewLine))
+            TextBox_INPUT.AppendText("'S: 31" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             If Not ReplyReceived() Then Exit Sub
             PRIMARY_BYTE1 = CByte(line)
@@ -47,7 +47,7 @@ Partial Public Class GARVEVEL_APP
 
             BufferOut(0) = 0
             BufferOut(1) = &H20
-            TextBox_INPUT.AppendText(("'S: 32" & vbNewLine))
+            TextBox_INPUT.AppendText("'S: 32" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             If Not ReplyReceived() Then Exit Sub
             PRIMARY_BYTE2 = CByte(line)
@@ -56,7 +56,7 @@ Partial Public Class GARVEVEL_APP
 
             BufferOut(0) = 0
             BufferOut(1) = &H21
-            TextBox_INPUT.AppendText(("'S: 33" & vbNewLine))
+            TextBox_INPUT.AppendText("'S: 33" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             If Not ReplyReceived() Then Exit Sub
             PRIMARY_BYTE3 = CByte(line)
@@ -65,7 +65,7 @@ Partial Public Class GARVEVEL_APP
 
             BufferOut(0) = 0
             BufferOut(1) = &H22
-            TextBox_INPUT.AppendText(("'S: 34" & vbNewLine))
+            TextBox_INPUT.AppendText("'S: 34" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE0 = CByte(line)
@@ -74,7 +74,7 @@ Partial Public Class GARVEVEL_APP
 
             BufferOut(0) = 0
             BufferOut(1) = &H23
-            TextBox_INPUT.AppendText(("'S: 35" & vbNewLine))
+            TextBox_INPUT.AppendText("'S: 35" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE1 = CByte(line)
@@ -83,7 +83,7 @@ Partial Public Class GARVEVEL_APP
 
             BufferOut(0) = 0
             BufferOut(1) = &H24
-            TextBox_INPUT.AppendText(("'S: 36" & vbNewLine))
+            TextBox_INPUT.AppendText("'S: 36" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE2 = CByte(line)
@@ -92,7 +92,7 @@ Partial Public Class GARVEVEL_APP
 
             BufferOut(0) = 0
             BufferOut(1) = &H25
-            TextBox_INPUT.AppendText(("'S: 37" & vbNewLine))
+            TextBox_INPUT.AppendText("'S: 37" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE3 = CByte(line)
@@ -101,7 +101,7 @@ Partial Public Class GARVEVEL_APP
 
             BufferOut(0) = 0
             BufferOut(1) = &H26
-            TextBox_INPUT.AppendText(("'S: 38" & vbNewLine))
+            TextBox_INPUT.AppendText("'S: 38" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE4 = CByte(line)
@@ -110,7 +110,7 @@ Partial Public Class GARVEVEL_APP
 
             BufferOut(0) = 0
             BufferOut(1) = &H27
-            TextBox_INPUT.AppendText(("'S: 39" & vbNewLine))
+            TextBox_INPUT.AppendText("'S: 39" & vbNewLine)
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             If Not ReplyReceived() Then Exit Sub
             SECONDARY_BYTE5 = CByte(line)
